@@ -281,7 +281,7 @@ Public Class Form1
 
         ' The file is removed first because the writes below append. DeleteFile throws if the file
         ' is missing, so the config must already exist.
-        My.Computer.FileSystem.DeleteFile(ConfigFile,
+        Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(ConfigFile,
              Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs,
              Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
 
