@@ -20,11 +20,15 @@ Public Class StartTests
                         End Try
                         Application.OpenForms(0).Close()
                     End Sub
-                shown.Start()
-                Dim program = GetType(WindowsApplication1.Form1).Assembly
-                Dim myApplication = program.GetType("WindowsApplication1.My.MyProject").GetProperty("Application", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-                myApplication.GetType().GetProperty("InternalCommandLine", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(myApplication, New ObjectModel.ReadOnlyCollection(Of String)(args))
-                program.EntryPoint.Invoke(Nothing, Nothing)
+                Try
+                    shown.Start()
+                    Dim program = GetType(WindowsApplication1.Form1).Assembly
+                    Dim myApplication = program.GetType("WindowsApplication1.My.MyProject").GetProperty("Application", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+                    myApplication.GetType().GetProperty("InternalCommandLine", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(myApplication, New ObjectModel.ReadOnlyCollection(Of String)(args))
+                    program.EntryPoint.Invoke(Nothing, Nothing)
+                Catch ex As Exception
+                    fault = ex
+                End Try
             End Sub)
         run.SetApartmentState(Threading.ApartmentState.STA)
         run.Start()
@@ -36,10 +40,22 @@ Public Class StartTests
     Public Sub Start_ShowsBothTabsAndTheFourBandsInOrder()
         RunMain({},
             Sub(form)
-                Dim tabs = CType(form.Controls.Find("TabControl1", True)(0), TabControl)
+                Dim tabs = CType(Find(form, "TabControl1"), TabControl)
                 Assert.Equal({"TabPage1", "TabPage2"}, tabs.TabPages.Cast(Of TabPage).Select(Function(p) p.Name))
-                Dim band = CType(form.Controls.Find("Band", True)(0), ComboBox)
-                Assert.Equal({"160m", "80m", "60m", "40m"}, band.Items.Cast(Of String))
+                Assert.Equal({"160m", "80m", "60m", "40m"}, CType(Find(form, "Band"), ComboBox).Items.Cast(Of String))
+                Assert.Equal("", Shown(form, "Position"))
+            End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData("/auto", 0, "4700")>
+    <InlineData("/settings", 1, "")>
+    Public Sub Start_AutoInitialisesOnTheTuningTab_OtherArgumentsOpenTheSettingsTab(argument As String, tab As Integer, position As String)
+        Folder()
+        RunMain({argument},
+            Sub(form)
+                Assert.Equal(tab, CType(Find(form, "TabControl1"), TabControl).SelectedIndex)
+                Assert.Equal(position, Shown(form, "Position"))
             End Sub)
     End Sub
 
