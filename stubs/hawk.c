@@ -20,7 +20,7 @@ int Sys_Initialise(void) { return 1; }          /* devices found */
 
 int Sys_GetMotorHawkCount(void) { return 1; }   /* Motor Hawk boards found */
 
-int Sys_CloseAllDevices(void) { move_steps = 0; return 0; }
+int Sys_CloseAllDevices(void) { return 0; }
 
 int Motor_SetType(int board, int type) { return 0; }
 

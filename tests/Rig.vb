@@ -4,7 +4,10 @@
 ''' </summary>
 Friend Module Rig
 
-    ''' <summary>MagLoCon.cfg as SaveConfig writes it: at position 4700, 3.629 MHz, on 80m.</summary>
+    ''' <summary>
+    ''' MagLoCon.cfg as SaveConfig writes it: at position 4700, 3.629 MHz, on 80m, moving 1 ms a step;
+    ''' extra lines go before the Hi_pos line.
+    ''' </summary>
     Function Config(Optional low As Integer = 500, Optional high As Integer = 9500, Optional position As Integer = 4700, Optional extra As String = "") As String
         Return String.Join(vbCrLf, "M_curpos :" & position & ": 3.629 ;", "Band :1 ;", extra & "Hi_pos :" & high & " ;",
             "Low_pos :" & low & " ;", "Interval1 :1 ;", "Pwr_run :80 ;", "Pwr_idle :20 ;", "Tune_steps:10 ;", "", "")
