@@ -136,10 +136,7 @@ Public Class StoreTests
             Click(form, "Scanner")
             CType(Find(form, "TabControl1"), TabControl).SelectedIndex = 0
             Find(form, "Mdsp2").Text = "3.555"
-            Dim limit = Now.AddSeconds(5)
-            While Not Find(form, "M1").Visible AndAlso Now < limit
-                Application.DoEvents()
-            End While
+            PumpUntil(Function() Find(form, "M1").Visible, 5)
             Assert.True(Find(form, "M1").Visible)
             Click(form, "M1")
             Assert.False(Find(form, "M1").Visible)
@@ -181,7 +178,8 @@ Public Class SettingsTests
         Using form = Open()
             Click(form, "Scanner")
             For Each box In {"M_cur=4800", "M_MaxPos=9000", "M_LowPos=600", "Interval=3", "Run_pwr=90", "Idle_pwr=10", "TuneDsp2=20"}
-                Find(form, box.Split("="c)(0)).Text = box.Split("="c)(1)
+                Dim nameAndText = box.Split("="c)
+                Find(form, nameAndText(0)).Text = nameAndText(1)
             Next
             Click(form, "Actuate")
             Assert.Equal("4800", Shown(form, "Position"))
@@ -199,9 +197,10 @@ Public Class PowerTests
         Using form = Open()
             Click(form, "Scanner")
             For Each mode In {"Pwr_On=80", "Pwr_Off=0", "Pwr_Auto=20"}
-                CType(Find(form, mode.Split("="c)(0)), RadioButton).Checked = True
-                Assert.Equal({mode.Split("="c)(1), mode.Split("="c)(1)}, {Shown(form, "Pwr_dsp1"), Shown(form, "Pwr_dsp2")})
-                Assert.Equal(If(mode.StartsWith("Pwr_On"), Color.Red, Color.LightGray), Find(form, "PowerLed").BackColor)
+                Dim radioAndPower = mode.Split("="c)
+                CType(Find(form, radioAndPower(0)), RadioButton).Checked = True
+                Assert.Equal({radioAndPower(1), radioAndPower(1)}, {Shown(form, "Pwr_dsp1"), Shown(form, "Pwr_dsp2")})
+                Assert.Equal(If(radioAndPower(0) = "Pwr_On", Color.Red, Color.LightGray), Find(form, "PowerLed").BackColor)
             Next
         End Using
     End Sub

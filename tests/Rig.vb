@@ -58,13 +58,18 @@ Friend Module Rig
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Find(form, name), {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Pumps the message loop until the status says Ready again, at most 10 s.</summary>
-    Sub WaitReady(form As Form)
-        Dim limit = Now.AddSeconds(10)
-        While Shown(form, "Status") <> "Ready" AndAlso Now < limit
+    ''' <summary>Pumps the message loop until done says so, at most the given seconds.</summary>
+    Sub PumpUntil(done As Func(Of Boolean), seconds As Integer)
+        Dim limit = Now.AddSeconds(seconds)
+        While Not done() AndAlso Now < limit
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         End While
+    End Sub
+
+    ''' <summary>Pumps the message loop until the status says Ready again, at most 10 s.</summary>
+    Sub WaitReady(form As Form)
+        PumpUntil(Function() Shown(form, "Status") = "Ready", 10)
     End Sub
 
     Function SavedConfig() As String()
