@@ -753,7 +753,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub progexit() Handles Escape.Click
+    Private Sub progexit()
         ' Power drops to 0 before the motor is stopped and the devices are closed.
         Energy = 0
         SetStepper()

@@ -233,7 +233,7 @@ Public Class ExitTests
         Using form = Open()
             Click(form, "Scanner")
             Dim power = Find(form, "Pwr_dsp1")
-            Click(form, "Escape")
+            Assert.Empty(Messages(Sub() Click(form, "Escape")))
             Assert.Equal("0", power.Text)
             Assert.True(form.IsDisposed)
         End Using
