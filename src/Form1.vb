@@ -267,7 +267,7 @@ Public Class Form1
         ' Read numeric configuration data from code
         ' Fill the file with ":" type fields
 
-        s(0) = "M_curpos :" & Val(M_cur.Text) & ": " & FormatNumber(display, 3) & " ;"
+        s(0) = "M_curpos :" & Val(M_cur.Text) & ": " & display.ToString("F3", Globalization.CultureInfo.InvariantCulture) & " ;"
         s(1) = "Band :" & bnd & " ;"
         s(2) = "Hi_pos :" & Val(M_MaxPos.Text) & " ;"
         s(3) = "Low_pos :" & Val(M_LowPos.Text) & " ;"
@@ -303,7 +303,7 @@ Public Class Form1
         ' Add data to string in ":" format
         For a = 0 To 7
             For b = 0 To 1
-                s = s & Val(Pre(bnd, a, b)) & ":"
+                s = s & Val(Pre(bnd, a, b)).ToString(Globalization.CultureInfo.InvariantCulture) & ":"
             Next b
         Next a
 
@@ -322,14 +322,14 @@ Public Class Form1
 
     Private Sub Fill_Band() 'Fill screen preset fields
 
-        Mdsp1.Text = FormatNumber(Pre(bnd, 0, 1), 3)
-        Mdsp2.Text = FormatNumber(Pre(bnd, 1, 1), 3)
-        Mdsp3.Text = FormatNumber(Pre(bnd, 2, 1), 3)
-        Mdsp4.Text = FormatNumber(Pre(bnd, 3, 1), 3)
-        Mdsp5.Text = FormatNumber(Pre(bnd, 4, 1), 3)
-        Mdsp6.Text = FormatNumber(Pre(bnd, 5, 1), 3)
-        Mdsp7.Text = FormatNumber(Pre(bnd, 6, 1), 3)
-        Mdsp8.Text = FormatNumber(Pre(bnd, 7, 1), 3)
+        Mdsp1.Text = Pre(bnd, 0, 1).ToString("F3", Globalization.CultureInfo.InvariantCulture)
+        Mdsp2.Text = Pre(bnd, 1, 1).ToString("F3", Globalization.CultureInfo.InvariantCulture)
+        Mdsp3.Text = Pre(bnd, 2, 1).ToString("F3", Globalization.CultureInfo.InvariantCulture)
+        Mdsp4.Text = Pre(bnd, 3, 1).ToString("F3", Globalization.CultureInfo.InvariantCulture)
+        Mdsp5.Text = Pre(bnd, 4, 1).ToString("F3", Globalization.CultureInfo.InvariantCulture)
+        Mdsp6.Text = Pre(bnd, 5, 1).ToString("F3", Globalization.CultureInfo.InvariantCulture)
+        Mdsp7.Text = Pre(bnd, 6, 1).ToString("F3", Globalization.CultureInfo.InvariantCulture)
+        Mdsp8.Text = Pre(bnd, 7, 1).ToString("F3", Globalization.CultureInfo.InvariantCulture)
 
         Band.SelectedIndex = bnd
 

@@ -50,18 +50,23 @@ End Class
 
 Public Class PresetTests
 
-    <Fact>
-    Public Sub Preset_RunsToItsStepAndSavesThePosition()
-        Using form = Open()
-            Click(form, "Scanner")
-            Click(form, "M1s")
-            Assert.Equal("Running!", Shown(form, "Status"))
-            WaitReady(form)
-            Assert.Equal("5000", Shown(form, "Position"))
-            Assert.Equal("3.500  MHz", Shown(form, "FreqDisplay"))
-            Assert.Equal("20", Shown(form, "Pwr_dsp1"))
-            Assert.Equal("M_curpos :5000: 3.500 ;", SavedConfig()(0))
-        End Using
+    <Theory>
+    <InlineData("en-US", "3.500  MHz")>
+    <InlineData("de-DE", "3,500  MHz")>
+    Public Sub Preset_RunsToItsStepAndSavesThePosition(culture As String, frequency As String)
+        InCulture(culture,
+            Sub()
+                Using form = Open()
+                    Click(form, "Scanner")
+                    Click(form, "M1s")
+                    Assert.Equal("Running!", Shown(form, "Status"))
+                    WaitReady(form)
+                    Assert.Equal("5000", Shown(form, "Position"))
+                    Assert.Equal(frequency, Shown(form, "FreqDisplay"))
+                    Assert.Equal("20", Shown(form, "Pwr_dsp1"))
+                    Assert.Equal("M_curpos :5000: 3.500 ;", SavedConfig()(0))
+                End Using
+            End Sub)
     End Sub
 
     <Fact>
@@ -130,25 +135,30 @@ End Class
 
 Public Class StoreTests
 
-    <Fact>
-    Public Sub Store_KeepsThePositionAndFrequencyInThatPresetAndScannerReadsItBack()
-        Using form = Open()
-            Click(form, "Scanner")
-            CType(Find(form, "TabControl1"), TabControl).SelectedIndex = 0
-            Find(form, "Mdsp2").Text = "3.555"
-            PumpUntil(Function() Find(form, "M1").Visible, 5)
-            Assert.True(Find(form, "M1").Visible)
-            Click(form, "M1")
-            Assert.False(Find(form, "M1").Visible)
-            Assert.Equal("3.555  MHz", Shown(form, "FreqDisplay"))
-            Assert.Equal(Presets(1).Replace("4900:3.51:", "4700:3.555:"), File.ReadAllText("Pre80.cfg"))
-            Assert.Equal("M_curpos :4700: 3.555 ;", SavedConfig()(0))
-        End Using
-        Using again As New WindowsApplication1.Form1()
-            again.Show()
-            Click(again, "Scanner")
-            Assert.Equal("3.555", Shown(again, "Mdsp2"))
-        End Using
+    <Theory>
+    <InlineData("en-US", "3.555  MHz")>
+    <InlineData("de-DE", "3,555  MHz")>
+    Public Sub Store_KeepsThePositionAndFrequencyInThatPresetAndScannerReadsItBack(culture As String, frequency As String)
+        InCulture(culture,
+            Sub()
+                Using form = Open()
+                    Click(form, "Scanner")
+                    CType(Find(form, "TabControl1"), TabControl).SelectedIndex = 0
+                    Find(form, "Mdsp2").Text = "3.555"
+                    PumpUntil(Function() Find(form, "M1").Visible, 5)
+                    Assert.True(Find(form, "M1").Visible)
+                    Click(form, "M1")
+                    Assert.False(Find(form, "M1").Visible)
+                    Assert.Equal(frequency, Shown(form, "FreqDisplay"))
+                    Assert.Equal(Presets(1).Replace("4900:3.51:", "4700:3.555:"), File.ReadAllText("Pre80.cfg"))
+                    Assert.Equal("M_curpos :4700: 3.555 ;", SavedConfig()(0))
+                End Using
+                Using again As New WindowsApplication1.Form1()
+                    again.Show()
+                    Click(again, "Scanner")
+                    Assert.Equal("3.555", Shown(again, "Mdsp2"))
+                End Using
+            End Sub)
     End Sub
 
 End Class

@@ -14,13 +14,14 @@ Friend Module Rig
     End Function
 
     ''' <summary>
-    ''' A band's preset file as SavePreset writes it. Preset n lies 100 steps below preset 0 per n and
-    ''' 0.01 MHz above it: 80m runs from 5000 and 3.5 MHz to 4300 and 3.57 MHz.
+    ''' A band's preset file as SavePreset writes it, a point before each fraction. Preset n lies 100
+    ''' steps below preset 0 per n and 0.01 MHz above it: 80m runs from 5000 and 3.5 MHz to 4300 and
+    ''' 3.57 MHz.
     ''' </summary>
     Function Presets(band As Integer) As String
         Dim row = ""
         For n = 0 To 7
-            row &= ({9000, 5000, 3100, 1800}(band) - 100 * n) & ":" & ({1810, 3500, 5352, 7000}(band) + 10 * n) / 1000 & ":"
+            row &= ({9000, 5000, 3100, 1800}(band) - 100 * n) & ":" & (({1810, 3500, 5352, 7000}(band) + 10 * n) / 1000).ToString(Globalization.CultureInfo.InvariantCulture) & ":"
         Next
         Return row
     End Function
@@ -70,6 +71,17 @@ Friend Module Rig
     ''' <summary>Pumps the message loop until the status says Ready again, at most 10 s.</summary>
     Sub WaitReady(form As Form)
         PumpUntil(Function() Shown(form, "Status") = "Ready", 10)
+    End Sub
+
+    ''' <summary>Runs act with the named culture's number format on this thread, then puts the old one back.</summary>
+    Sub InCulture(name As String, act As Action)
+        Dim before = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(name)
+        Try
+            act()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = before
+        End Try
     End Sub
 
     Function SavedConfig() As String()
