@@ -124,9 +124,8 @@ Public Class Form1
 
             MsgBox("# of Boards: " & MotorHawkCount & "  Program only supports 1 Motor Hawk board!")
 
-            ' Me.Close does not end this method, so the rest of Initiate still runs after this
-            ' call.
             progexit()
+            Exit Sub
 
         End If
 
