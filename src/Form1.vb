@@ -260,7 +260,6 @@ Public Class Form1
         ' line.
         Dim s(8) As String
         Dim buffer As String
-        Dim fn As Integer
 
         ' Read string configuration file from config edit boxes
         ' Read numeric configuration data from code
