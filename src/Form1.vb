@@ -145,7 +145,7 @@ Public Class Form1
                     ' Only the text before the first ";" is used, and it is then split on ":".
                     ' "M_curpos :1234: 3.650 ;" gives the key "M_curpos ", the position "1234" and
                     ' the frequency " 3.650 ". Val skips the spaces.
-                    currentRow = CType(MyReader.ReadFields()(0).Split(":"), String())
+                    currentRow = MyReader.ReadFields()(0).Split(":")
 
                     ' Keys match by Contains and the first hit wins, so a new key must not contain
                     ' an existing one. Only MalformedLineException is caught here.
@@ -202,7 +202,7 @@ Public Class Form1
                 'If any lines are corrupt, report an error and continue parsing.
                 While Not MyReader.EndOfData
                     Try
-                        currentRow = CType(MyReader.ReadFields()(0).Split(":"), String())
+                        currentRow = MyReader.ReadFields()(0).Split(":")
 
                         For a = 0 To 7
                             For b = 0 To 1
@@ -301,7 +301,7 @@ Public Class Form1
         ' Add data to string in ":" format
         For a = 0 To 7
             For b = 0 To 1
-                s = s & Val(Pre(bnd, a, b)).ToString(Globalization.CultureInfo.InvariantCulture) & ":"
+                s = s & Pre(bnd, a, b).ToString(Globalization.CultureInfo.InvariantCulture) & ":"
             Next b
         Next a
 
