@@ -596,7 +596,7 @@ Public Class Form1
 
     Private Sub MotorRunTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MotorRunTimer.Tick
 
-        Dim test As Double = NativeMethods.Motor_GetStepsRemaining(BoardNumber, StepsRemaining)
+        Dim RtnCode As Integer = NativeMethods.Motor_GetStepsRemaining(BoardNumber, StepsRemaining)
 
         If StepsRemaining > 0 Then
             If LeftRight = 1 Then
@@ -624,7 +624,7 @@ Public Class Form1
 
         ' The move counts as done only when the call returns zero and no steps remain. Only then
         ' is M_curpos set to the target, the busy flag cleared and the position saved.
-        If test = 0 And StepsRemaining = 0 Then
+        If RtnCode = 0 And StepsRemaining = 0 Then
             MotorRunTimer.Stop()
             M_curpos = M_newpos
             M_cur.Text = M_curpos
