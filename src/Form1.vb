@@ -70,7 +70,7 @@ Public Class Form1
     Dim Hi_band_step As Double
     Dim Delta_step As Double
     Dim Delta_freq As Double
-    Dim Step_rade As Double
+    Dim Step_rate As Double
     Dim Freq_dif As Double
     Dim bnd As Integer
     Dim PreNr As Integer
@@ -481,8 +481,8 @@ Public Class Form1
         ' 0.0003 MHz per step, so 50 steps move the estimate by 0.015 MHz. If both positions are
         ' equal the divisor is zero, and Double then gives Infinity or NaN rather than an
         ' exception.
-        Step_rade = Delta_freq / Delta_step
-        Freq_dif = Step_rade * steps
+        Step_rate = Delta_freq / Delta_step
+        Freq_dif = Step_rate * steps
 
     End Sub
 
