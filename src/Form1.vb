@@ -308,7 +308,7 @@ Public Class Form1
         My.Computer.FileSystem.WriteAllText(PreSetFile(bnd), s, False)
     End Sub
 
-    Private Sub Band_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Band.SelectedValueChanged
+    Private Sub Band_SelectedValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Band.SelectedValueChanged
 
         ' bnd follows the combo index, so the combo must list the bands in bandname order.
         bnd = Band.SelectedIndex
@@ -698,7 +698,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Interval_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Interval.TextChanged
+    Private Sub Interval_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Interval.TextChanged
 
         ' Takes effect at the next SetStepper call.
         Interval1 = Val(Interval.Text)
@@ -744,7 +744,7 @@ Public Class Form1
 
 #Region " Close Application"
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Escape.Click
+    Private Sub Escape_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Escape.Click
         Energy = 0
         SetStepper()
         progexit()
@@ -783,7 +783,7 @@ Public Class Form1
     End Sub
 
 
-    Private Sub SaveConfig(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Actuate.Click
+    Private Sub Actuate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Actuate.Click
     End Sub
 
     Private Sub Pwr_dsp1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pwr_dsp1.TextChanged
@@ -814,7 +814,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Band_SelectedIndexChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Band.SelectedIndexChanged
+    Private Sub Band_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Band.SelectedIndexChanged
 
 
     End Sub
